@@ -22,7 +22,8 @@ Public Class Form1
         Else
             SecToolStripMenuItem2.Checked = True
         End If
-        Visible = False
+        ' Show follows Load and would undo a plain Visible = False, so the form hides after it.
+        BeginInvoke(New MethodInvoker(AddressOf Hide))
     End Sub
 
     Private Sub NotifyIcon1_DoubleClick(sender As Object, e As System.EventArgs) Handles NotifyIcon1.DoubleClick
