@@ -5,7 +5,7 @@ Public Class Form1
     Public en As Boolean = True
     <DllImportAttribute("winmm.dll", EntryPoint:="mciSendStringA", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
     Private Shared Function mciSendString(<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpstrCommand As String, _
-               ByVal lpstrReturnString As Long, ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Long
+               ByVal lpstrReturnString As IntPtr, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
     End Function
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         WindowState = FormWindowState.Minimized

@@ -5,7 +5,7 @@
 #include <stdio.h>
 #include <stdlib.h>
 
-long long mciSendStringA(const char *command, long long returnString, long long returnLength, long long callback)
+unsigned int mciSendStringA(const char *command, char *returnString, unsigned int returnLength, void *callback)
 {
     const char *path = getenv("WINMM_LOG");
     FILE *out = path ? fopen(path, "a") : stdout;

@@ -132,6 +132,10 @@ Public Class Form1Tests
                 Raise(form.NotifyIcon1, "OnDoubleClick", EventArgs.Empty)
                 Assert.Empty(File.ReadAllLines(log))
             End Using
+            ' winmm takes pointer-sized buffer and window arguments and a 32-bit length, as 32-bit callers need.
+            Dim declared = GetType(Form1).GetMethod("mciSendString", BindingFlags.NonPublic Or BindingFlags.Static)
+            Assert.Equal({GetType(String).MakeByRefType(), GetType(IntPtr), GetType(Integer), GetType(IntPtr)}, declared.GetParameters().Select(Function(p) p.ParameterType))
+            Assert.Equal(GetType(Integer), declared.ReturnType)
         Finally
             Environment.SetEnvironmentVariable("WINMM_LOG", Nothing)
             File.Delete(log)
