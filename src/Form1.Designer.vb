@@ -23,7 +23,7 @@ Partial Class Form1
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.WaiteTimeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.WaitTimeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SecToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SecToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.SecToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
@@ -48,18 +48,18 @@ Partial Class Form1
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.WaiteTimeToolStripMenuItem, Me.ToolStripSeparator1, Me.DisableToolStripMenuItem, Me.ToolStripSeparator2, Me.ExitToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.WaitTimeToolStripMenuItem, Me.ToolStripSeparator1, Me.DisableToolStripMenuItem, Me.ToolStripSeparator2, Me.ExitToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(120, 82)
         Me.ContextMenuStrip1.Text = "exit"
         '
-        'WaiteTimeToolStripMenuItem
+        'WaitTimeToolStripMenuItem
         '
-        Me.WaiteTimeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SecToolStripMenuItem, Me.SecToolStripMenuItem1, Me.SecToolStripMenuItem2})
-        Me.WaiteTimeToolStripMenuItem.Image = CType(resources.GetObject("WaiteTimeToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.WaiteTimeToolStripMenuItem.Name = "WaiteTimeToolStripMenuItem"
-        Me.WaiteTimeToolStripMenuItem.Size = New System.Drawing.Size(119, 22)
-        Me.WaiteTimeToolStripMenuItem.Text = "Wait time"
+        Me.WaitTimeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SecToolStripMenuItem, Me.SecToolStripMenuItem1, Me.SecToolStripMenuItem2})
+        Me.WaitTimeToolStripMenuItem.Image = CType(resources.GetObject("WaitTimeToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.WaitTimeToolStripMenuItem.Name = "WaitTimeToolStripMenuItem"
+        Me.WaitTimeToolStripMenuItem.Size = New System.Drawing.Size(119, 22)
+        Me.WaitTimeToolStripMenuItem.Text = "Wait time"
         '
         'SecToolStripMenuItem
         '
@@ -135,7 +135,7 @@ Partial Class Form1
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DisableToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WaiteTimeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WaitTimeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SecToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SecToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SecToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem

@@ -26,7 +26,7 @@ Public Class Form1Tests
     End Sub
 
     Private Shared Function Checked(form As Form1) As String
-        Return String.Join(",", From item In form.WaiteTimeToolStripMenuItem.DropDownItems.OfType(Of ToolStripMenuItem)()
+        Return String.Join(",", From item In form.WaitTimeToolStripMenuItem.DropDownItems.OfType(Of ToolStripMenuItem)()
                                 Where item.Checked Select item.Text)
     End Function
 
@@ -56,7 +56,7 @@ Public Class Form1Tests
     Public Sub WaitItemsCheckThemselvesAndStoreTheirWait()
         Store(Nothing)
         Using form = Loaded()
-            For Each item In form.WaiteTimeToolStripMenuItem.DropDownItems.OfType(Of ToolStripMenuItem)().Reverse()
+            For Each item In form.WaitTimeToolStripMenuItem.DropDownItems.OfType(Of ToolStripMenuItem)().Reverse()
                 item.PerformClick()
                 Assert.Equal(item.Text, Checked(form))
                 Assert.Equal(item.Text.Split(" "c)(0) & "000", GetSetting("MyApp", "Startup", "Height"))
