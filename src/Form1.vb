@@ -2,7 +2,7 @@ Imports System.Threading
 Imports System.Runtime.InteropServices
 
 Public Class Form1
-    Public en As Boolean = True
+    Public ejectEnabled As Boolean = True
     <DllImportAttribute("winmm.dll", EntryPoint:="mciSendStringA", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
     Private Shared Function mciSendString(<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpstrCommand As String, _
                ByVal lpstrReturnString As IntPtr, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
@@ -27,7 +27,7 @@ Public Class Form1
     End Sub
 
     Private Sub NotifyIcon1_DoubleClick(sender As Object, e As System.EventArgs) Handles NotifyIcon1.DoubleClick
-        If en = True Then
+        If ejectEnabled = True Then
             ' The "Wait" flag makes each call return only after the tray has finished moving, so
             ' the delay counts from a fully open door.
             mciSendString("Set CDAudio Door Open Wait", Nothing, Nothing, Nothing)
@@ -47,12 +47,12 @@ Public Class Form1
         If DisableToolStripMenuItem.Text = "Disable" Then
             DisableToolStripMenuItem.Text = "Enable"
             DisableToolStripMenuItem.Image = PictureBox1.ErrorImage
-            en = False
+            ejectEnabled = False
         Else
             DisableToolStripMenuItem.Text = "Disable"
             Enabled = True
             DisableToolStripMenuItem.Image = PictureBox1.Image
-            en = True
+            ejectEnabled = True
         End If
     End Sub
     Private Sub SecToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SecToolStripMenuItem.Click

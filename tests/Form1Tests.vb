@@ -73,11 +73,11 @@ Public Class Form1Tests
             form.DisableToolStripMenuItem.PerformClick()
             Assert.Equal("Enable", form.DisableToolStripMenuItem.Text)
             Assert.Same(form.PictureBox1.ErrorImage, form.DisableToolStripMenuItem.Image)
-            Assert.False(form.en)
+            Assert.False(form.ejectEnabled)
             form.DisableToolStripMenuItem.PerformClick()
             Assert.Equal("Disable", form.DisableToolStripMenuItem.Text)
             Assert.Same(form.PictureBox1.Image, form.DisableToolStripMenuItem.Image)
-            Assert.True(form.en)
+            Assert.True(form.ejectEnabled)
         End Using
     End Sub
 
