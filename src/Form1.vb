@@ -79,10 +79,10 @@ Public Class Form1
 
     Private Sub NotifyIcon1_MouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseMove
         ' Static keeps its value between calls, so the help balloon shows only once per run.
-        Static shn As Boolean = False
-        If shn = False Then
+        Static balloonShown As Boolean = False
+        If balloonShown = False Then
             NotifyIcon1.ShowBalloonTip(1000)
-            shn = True
+            balloonShown = True
         End If
     End Sub
 End Class
