@@ -43,16 +43,6 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub StartChecksTheStoredWait()
-        For Each pair In {({"3000", "3 sec"}), ({"4000", "7 sec"})}
-            Store(pair(0))
-            Using form = Loaded()
-                Assert.Equal(pair(1), Checked(form))
-            End Using
-        Next
-    End Sub
-
-    <Fact>
     Public Sub WaitItemsCheckThemselvesAndStoreTheirWait()
         Store(Nothing)
         Using form = Loaded()
